@@ -1,6 +1,11 @@
 Public Class JobTests
+    Implements IDisposable
 
     Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Folder, True)
+    End Sub
 
     ' Makes a file of the given bytes in this test's folder and returns its path.
     Private Function MakeFile(ByVal name As String, ByVal bytes() As Byte) As String
@@ -47,7 +52,7 @@ Public Class JobTests
         Dim closer As New Timer With {.Interval = 500}
         AddHandler closer.Tick, Sub()
                                     closer.Stop()
-                                    seen = Application.OpenForms(0)
+                                    seen = Application.OpenForms(Application.OpenForms.Count - 1)
                                     visible = seen.Visible
                                     seen.Close()
                                 End Sub
