@@ -4,10 +4,8 @@ Public Class Form1
 
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles BinaryDialog.FileOk
 
-        BinaryName = Me.BinaryDialog.FileName
-
         Dim BinInfo As System.IO.FileInfo
-        BinInfo = My.Computer.FileSystem.GetFileInfo(BinaryName)
+        BinInfo = My.Computer.FileSystem.GetFileInfo(Me.BinaryDialog.FileName)
 
         ' A file over 66000 bytes is rejected before the add button is enabled.
         If BinInfo.Length > 66000 Then
@@ -15,6 +13,7 @@ Public Class Form1
             Exit Sub
         End If
 
+        BinaryName = Me.BinaryDialog.FileName
         Me.SelectTiosButton.Text = "Binary Selected"
         Me.AddTPCButton.Enabled = True
     End Sub

@@ -121,6 +121,7 @@ Public Class JobTests
         Dim firmware() As Byte = {1, 2, 3}
         Dim tpcs As Byte()() = {New Byte() {7, 8}, New Byte() {9}}
         Choose(form.BinaryDialog, MakeFile("tios.bin", firmware))
+        Assert.Equal(1, ClosingMessages(Sub() Choose(form.BinaryDialog, MakeFile("big.bin", New Byte(66000) {}))))
         Choose(form.TPCDialog, MakeFile("a.tpc", tpcs(0)), MakeFile("b.tpc", tpcs(1)))
 
         Assert.Equal(1, ClosingMessages(AddressOf form.GenerateFilesButton.PerformClick))
