@@ -2,7 +2,7 @@ Public Class Form1
 
     Private BinaryName As String
 
-    Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles BinaryDialog.FileOk
+    Private Sub BinaryDialog_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles BinaryDialog.FileOk
 
         Dim BinInfo As System.IO.FileInfo
         BinInfo = My.Computer.FileSystem.GetFileInfo(Me.BinaryDialog.FileName)
